@@ -397,6 +397,7 @@ Partial Class Form1
       Me.buttonExit.Size = New System.Drawing.Size(88, 32)
       Me.buttonExit.Text = "Exit"
       Me.BackColor = System.Drawing.Color.DeepSkyBlue
+      Me.ClientSize = New System.Drawing.Size(640, 420)
       Me.Controls.Add(Me.textBoxXor)
       Me.Controls.Add(Me.panel2)
       Me.Controls.Add(Me.comboBoxChannel)

@@ -646,6 +646,7 @@ Partial Class fmMain
         'fmMain
         '
         Me.BackColor = System.Drawing.Color.Cyan
+        Me.ClientSize = New System.Drawing.Size(640, 415)
         Me.Controls.Add(Me.panel3)
         Me.Controls.Add(Me.labelSet)
         Me.Controls.Add(Me.labelReslutMsg)

@@ -159,7 +159,7 @@ Public Class fmMain
             panel3.Enabled = True
             panel4.Enabled = True
             panel5.Enabled = True
-            StrTmp = "i8091 Card in " & Convert.ToString(slot91) & " slot"   'display message
+            StrTmp = "I-8091 Card in " & Convert.ToString(slot91) & " Slot"   'display message
             labelCard.Text = StrTmp
             ' Order matters: register the slot, reset the card, then push the cached card1_*
             ' values, so the card ends up with what the panel shows.

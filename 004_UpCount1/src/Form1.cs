@@ -376,6 +376,7 @@ namespace UpCount1
             // 
             // Form1
             // 
+            this.ClientSize = new System.Drawing.Size(600, 350);
             this.Controls.Add(this.textBoxXor);
             this.Controls.Add(this.textBoxA0);
             this.Controls.Add(this.label11);
