@@ -25,16 +25,20 @@
         form.Show()
     End Sub
 
+    ''' <summary>Chooses the channel, presses Set 8080 Channel Mode and answers its dialog.</summary>
+    Private Sub InSetModeDialog(ByVal channel As Integer, ByVal fill As Action(Of I8080.FormSetMode))
+        form.comboBoxChannel.SelectedIndex = channel
+        Answer(AddressOf form.buttonSetMode.PerformClick, Sub(dialog) fill(DirectCast(dialog, I8080.FormSetMode)))
+    End Sub
+
     ''' <summary>Sets a channel's mode through the Set 8080 Channel Mode dialog.</summary>
     Private Sub SetMode(ByVal channel As Integer, ByVal channelMode As Integer, Optional ByVal lowPass As Boolean = False)
-        form.comboBoxChannel.SelectedIndex = channel
-        Answer(AddressOf form.buttonSetMode.PerformClick,
-               Sub(dialog)
-                   Dim setMode As I8080.FormSetMode = DirectCast(dialog, I8080.FormSetMode)
-                   setMode.comboBoxChannelMode.SelectedIndex = channelMode
-                   setMode.checkBoxLowPass.CheckState = If(lowPass, CheckState.Checked, CheckState.Unchecked)
-                   setMode.button1.PerformClick()
-               End Sub)
+        InSetModeDialog(channel,
+                        Sub(setMode)
+                            setMode.comboBoxChannelMode.SelectedIndex = channelMode
+                            setMode.checkBoxLowPass.CheckState = If(lowPass, CheckState.Checked, CheckState.Unchecked)
+                            setMode.button1.PerformClick()
+                        End Sub)
     End Sub
 
     Private Function CardMode(ByVal ch As Integer) As Short
@@ -122,16 +126,14 @@
 
     <Test> Public Sub SetChannelModeWritesTheComposedWord()
         Start()
-        form.comboBoxChannel.SelectedIndex = 2
-        Answer(AddressOf form.buttonSetMode.PerformClick,
-               Sub(dialog)
-                   Dim setMode As I8080.FormSetMode = DirectCast(dialog, I8080.FormSetMode)
-                   Assert.That(setMode.textBoxChannel.Text, [Is].EqualTo("A1"))
-                   setMode.comboBoxChannelMode.SelectedIndex = 2
-                   setMode.comboBoxFreqMode.SelectedIndex = 1
-                   setMode.checkBoxLowPass.CheckState = CheckState.Checked
-                   setMode.button1.PerformClick()
-               End Sub)
+        InSetModeDialog(2,
+                        Sub(setMode)
+                            Assert.That(setMode.textBoxChannel.Text, [Is].EqualTo("A1"))
+                            setMode.comboBoxChannelMode.SelectedIndex = 2
+                            setMode.comboBoxFreqMode.SelectedIndex = 1
+                            setMode.checkBoxLowPass.CheckState = CheckState.Checked
+                            setMode.button1.PerformClick()
+                        End Sub)
         Assert.That(CardMode(2), [Is].EqualTo(&H46S))
         Assert.That(form.textBoxModeA1.Text, [Is].EqualTo("46"))
         Assert.That(form.buttonClrA1.Enabled, [Is].False, "no clear in frequency mode")
@@ -180,16 +182,14 @@
     <Test> Public Sub ModeWordKeepsTheFrequencyModeAndAddsTheFlagBits()
         Start()
         For Each lowPass As Boolean In {False, True}
-            form.comboBoxChannel.SelectedIndex = 4
-            Answer(AddressOf form.buttonSetMode.PerformClick,
-                   Sub(dialog)
-                       Dim setMode As I8080.FormSetMode = DirectCast(dialog, I8080.FormSetMode)
-                       setMode.comboBoxChannelMode.SelectedIndex = 2
-                       setMode.comboBoxFreqMode.SelectedIndex = 2
-                       setMode.comboBoxChannelMode.SelectedIndex = 3
-                       setMode.checkBoxLowPass.CheckState = If(lowPass, CheckState.Checked, CheckState.Unchecked)
-                       setMode.button1.PerformClick()
-                   End Sub)
+            InSetModeDialog(4,
+                            Sub(setMode)
+                                setMode.comboBoxChannelMode.SelectedIndex = 2
+                                setMode.comboBoxFreqMode.SelectedIndex = 2
+                                setMode.comboBoxChannelMode.SelectedIndex = 3
+                                setMode.checkBoxLowPass.CheckState = If(lowPass, CheckState.Checked, CheckState.Unchecked)
+                                setMode.button1.PerformClick()
+                            End Sub)
             Assert.That(form.textBoxModeA2.Text, [Is].EqualTo(If(lowPass, "4B", "B")))
         Next
     End Sub
@@ -204,13 +204,11 @@
 
     <Test> Public Sub CancelWritesNoMode()
         Start()
-        form.comboBoxChannel.SelectedIndex = 6
-        Answer(AddressOf form.buttonSetMode.PerformClick,
-               Sub(dialog)
-                   Dim setMode As I8080.FormSetMode = DirectCast(dialog, I8080.FormSetMode)
-                   setMode.comboBoxChannelMode.SelectedIndex = 3
-                   setMode.button2.PerformClick()
-               End Sub)
+        InSetModeDialog(6,
+                        Sub(setMode)
+                            setMode.comboBoxChannelMode.SelectedIndex = 3
+                            setMode.button2.PerformClick()
+                        End Sub)
         Assert.That(CardMode(6), [Is].EqualTo(0S))
         Assert.That(form.textBoxModeA3.Text, [Is].EqualTo("0"))
     End Sub
