@@ -70,12 +70,12 @@ namespace I8080
             button2 = new Button { Location = new Point(320, 48), Size = new Size(136, 20), Text = "Read8080DiXor" };
             button3 = new Button { Location = new Point(8, 64), Text = "ClearA0" };
             button4 = new Button { Location = new Point(8, 96), Text = "ClearB0" };
-            button5 = new Button { Location = new Point(8, 160), Text = "ClearB0" };
-            button6 = new Button { Location = new Point(8, 128), Text = "ClearA0" };
-            button7 = new Button { Location = new Point(8, 192), Text = "ClearA0" };
-            button8 = new Button { Location = new Point(8, 224), Text = "ClearB0" };
-            button9 = new Button { Location = new Point(8, 256), Text = "ClearA0" };
-            button10 = new Button { Location = new Point(8, 288), Text = "ClearB0" };
+            button5 = new Button { Location = new Point(8, 160), Text = "ClearB1" };
+            button6 = new Button { Location = new Point(8, 128), Text = "ClearA1" };
+            button7 = new Button { Location = new Point(8, 192), Text = "ClearA2" };
+            button8 = new Button { Location = new Point(8, 224), Text = "ClearB2" };
+            button9 = new Button { Location = new Point(8, 256), Text = "ClearA3" };
+            button10 = new Button { Location = new Point(8, 288), Text = "ClearB3" };
             button11 = new Button { Location = new Point(16, 328), Size = new Size(104, 24), Text = "Enable Auto Scan" };
             button12 = new Button { Location = new Point(144, 328), Size = new Size(104, 24), Text = "Enable Auto Scan" };
             button13 = new Button { Location = new Point(280, 88), Size = new Size(176, 24), Text = "Set 8080 Channel Mode" };

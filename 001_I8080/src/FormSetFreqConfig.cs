@@ -186,14 +186,20 @@ namespace I8080
 		// In read-only mode OK writes nothing back and only closes.
 		if (!Form1.ReadOnlyForm) {
 		// Each value must parse as a 16-bit integer (-32768 to 32767). Empty, non-numeric or
-		// out-of-range text throws here, so earlier fields stay written, setOK stays unset and the
-		// dialog stays open.
-		Form1.AutoTT = Convert.ToInt16(this.textBoxAutoTT.Text);
-		Form1.AutoVV = Convert.ToInt16(this.textBoxAutoVV.Text);
-		Form1.LowTT = Convert.ToInt16(this.textBoxLowTT.Text);
-		Form1.LowVV = Convert.ToInt16(this.textBoxLowVV.Text);
-		Form1.HighTT = Convert.ToInt16(this.textBoxHighTT.Text);
-		Form1.HighVV = Convert.ToInt16(this.textBoxHighVV.Text);
+		// out-of-range text throws here; a note then says so, setOK stays unset and the dialog
+		// stays open. Form1 reads the card again before each opening, so fields written before
+		// the throw are never sent.
+		try {
+			Form1.AutoTT = Convert.ToInt16(this.textBoxAutoTT.Text);
+			Form1.AutoVV = Convert.ToInt16(this.textBoxAutoVV.Text);
+			Form1.LowTT = Convert.ToInt16(this.textBoxLowTT.Text);
+			Form1.LowVV = Convert.ToInt16(this.textBoxLowVV.Text);
+			Form1.HighTT = Convert.ToInt16(this.textBoxHighTT.Text);
+			Form1.HighVV = Convert.ToInt16(this.textBoxHighVV.Text);
+		} catch (Exception ex) when (ex is FormatException || ex is OverflowException) {
+			MessageBox.Show(ex.Message, "Note", MessageBoxButtons.OK, MessageBoxIcon.Error);
+			return;
+		}
 		// Set only after all six conversions succeed.
 		Form1.setOK = true;
 		}

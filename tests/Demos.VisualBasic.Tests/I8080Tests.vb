@@ -258,10 +258,13 @@
                          Sub(dialog)
                              Dim config As I8080.FormFreqConfigDlg = DirectCast(dialog, I8080.FormFreqConfigDlg)
                              config.textBoxLowTT.Text = "70000"
-                             Assert.Throws(Of OverflowException)(AddressOf config.buttonOK.PerformClick)
-                             Assert.That(config.Visible, [Is].True)
-                             config.buttonCancel.PerformClick()
-                         End Sub))
+                             config.BeginInvoke(Sub() config.buttonOK.PerformClick())
+                         End Sub,
+                         Sub(note)
+                             Assert.That(note.Text, [Is].EqualTo("Note"))
+                             Press(note, "OK")
+                         End Sub,
+                         Sub(dialog) DirectCast(dialog, I8080.FormFreqConfigDlg).buttonCancel.PerformClick()))
         Assert.That(sent, Does.Not.Contain("SetFreqConfiguration"))
     End Sub
 End Class
