@@ -97,34 +97,47 @@ Partial Public Class fmDlg1	'dialog box form class
     End Sub
 
     ''' <summary>
-    ''' Conversions run in order and throw on empty, non-numeric or out-of-range text. Fields
-    ''' assigned before the throw keep their new values, and fmMain.btnOK is then left unset.
+    ''' Conversions throw on empty, non-numeric or out-of-range text, and a speed outside its
+    ''' label's range throws too. A note then says so, the dialog stays open and fmMain.btnOK stays
+    ''' unset. Every box is converted before any fmMain field is stored.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Try
         Select Case fmMain.cmdNo
             Case 2
                 ' Convert.ToByte accepts 0 to 255, so 0 and 255 pass although the label says
                 ' 1~254.
-                fmMain.card1_DDA = Convert.ToByte(textBox1.Text)
-                fmMain.card1_AD = Convert.ToByte(textBox2.Text)
-                fmMain.card1_LSP = Convert.ToInt32(textBox3.Text)
-                fmMain.card1_HSP = Convert.ToInt32(textBox4.Text)
+                Dim dda As Byte = Convert.ToByte(textBox1.Text), ad As Byte = Convert.ToByte(textBox2.Text)
+                Dim lsp As Integer = Convert.ToInt32(textBox3.Text), hsp As Integer = Convert.ToInt32(textBox4.Text)
+                If lsp < 1 Or lsp > 254 Or hsp < lsp Or hsp > 2040 Then Throw New OverflowException(label3.Text & ", " & label4.Text)
+                fmMain.card1_DDA = dda
+                fmMain.card1_AD = ad
+                fmMain.card1_LSP = lsp
+                fmMain.card1_HSP = hsp
             Case 23
                 ' Convert.ToInt16 accepts -32768 to 32767, so values beyond the labelled -2047 ~
                 ' 2047 still pass.
-                fmMain.xpulse = Convert.ToInt16(textBox1.Text)
-                fmMain.ypulse = Convert.ToInt16(textBox2.Text)
+                Dim xpulse As Short = Convert.ToInt16(textBox1.Text), ypulse As Short = Convert.ToInt16(textBox2.Text)
+                fmMain.xpulse = xpulse
+                fmMain.ypulse = ypulse
             Case 24
-                fmMain.x = Convert.ToInt32(textBox1.Text)
-                fmMain.y = Convert.ToInt32(textBox2.Text)
+                Dim x As Integer = Convert.ToInt32(textBox1.Text), y As Integer = Convert.ToInt32(textBox2.Text)
+                fmMain.x = x
+                fmMain.y = y
             Case 25
-                fmMain.x = Convert.ToInt32(textBox1.Text)
-                fmMain.y = Convert.ToInt32(textBox2.Text)
-                fmMain.speed = Convert.ToInt32(textBox3.Text)
+                Dim x As Integer = Convert.ToInt32(textBox1.Text), y As Integer = Convert.ToInt32(textBox2.Text)
+                Dim speed As Integer = Convert.ToInt32(textBox3.Text)
+                If speed < fmMain.card1_LSP Or speed > 2040 Then Throw New OverflowException(label3.Text)
+                fmMain.x = x
+                fmMain.y = y
+                fmMain.speed = speed
             Case 26
-                fmMain.x = Convert.ToInt32(textBox1.Text)
-                fmMain.y = Convert.ToInt32(textBox2.Text)
-                fmMain.speed = Convert.ToInt32(textBox3.Text)
+                Dim x As Integer = Convert.ToInt32(textBox1.Text), y As Integer = Convert.ToInt32(textBox2.Text)
+                Dim speed As Integer = Convert.ToInt32(textBox3.Text)
+                If speed < fmMain.card1_LSP Or speed > 2040 Then Throw New OverflowException(label3.Text)
+                fmMain.x = x
+                fmMain.y = y
+                fmMain.speed = speed
                 If radioButton1.Checked = True Then
                     ' A nonzero dir other than 1 that was shown as CCW is stored back as 1.
                     fmMain.dir = 0
@@ -132,16 +145,23 @@ Partial Public Class fmDlg1	'dialog box form class
                     fmMain.dir = 1
                 End If
             Case 27
-                fmMain.x = Convert.ToInt32(textBox1.Text)
-                fmMain.y = Convert.ToInt32(textBox2.Text)
-                fmMain.R = Convert.ToInt32(textBox3.Text)
-                fmMain.speed = Convert.ToInt32(textBox4.Text)
+                Dim x As Integer = Convert.ToInt32(textBox1.Text), y As Integer = Convert.ToInt32(textBox2.Text)
+                Dim r As Integer = Convert.ToInt32(textBox3.Text), speed As Integer = Convert.ToInt32(textBox4.Text)
+                If speed < fmMain.card1_LSP Or speed > 2040 Then Throw New OverflowException(label4.Text)
+                fmMain.x = x
+                fmMain.y = y
+                fmMain.R = r
+                fmMain.speed = speed
                 If radioButton1.Checked = True Then
                     fmMain.dir = 0
                 Else
                     fmMain.dir = 1
                 End If
         End Select
+        Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is OverflowException
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
+            Exit Sub
+        End Try
         ' Reached only when every conversion succeeded. Cancel never touches this flag. An
         ' unmatched cmdNo still reaches here with nothing stored.
         fmMain.btnOK = True

@@ -188,6 +188,7 @@ Public Class fmDlg2
 	End Sub
 
 	Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+		Try
 		Select Case fmMain.cmdNo
 			Case 3
 				If radioButton1.Checked = True Then
@@ -247,8 +248,9 @@ Public Class fmDlg2
 				If radioButton2.Checked = True Then
 					fmMain.axis = 2
 				End If
-				' Convert.ToInt32 throws on empty, non-numeric or out-of-Int32 text. The
-				' dialog then stays open and fmMain.btnOK is not set.
+				' Convert.ToInt32 throws on empty, non-numeric or out-of-Int32 text. A note
+				' then says so, the dialog stays open and fmMain.btnOK is not set. fmMain
+				' clears axis before each opening, so an axis stored before the throw is unused.
 				fmMain.pulse = Convert.ToInt32(textBox1.Text)
 			Case 16, 17
 				If radioButton1.Checked = True Then
@@ -263,6 +265,11 @@ Public Class fmDlg2
 					fmMain.dir = 1
 				End If
 			Case 18
+				' The speed is converted and checked against its label before anything is
+				' stored: text that Convert.ToInt32 rejects, or a speed outside 0~2040,
+				' throws before fmMain.btnOK is set.
+				Dim cspSpeed As Integer = Convert.ToInt32(textBox1.Text)
+				If cspSpeed < 0 Or cspSpeed > 2040 Then Throw New OverflowException(label3.Text)
 				If radioButton1.Checked = True Then
 					fmMain.axis = 1
 				End If
@@ -274,11 +281,13 @@ Public Class fmDlg2
 				Else
 					fmMain.dir = 1
 				End If
-				' As with the pulse, text that Convert.ToInt32 rejects throws before
-				' fmMain.btnOK is set.
-				fmMain.speed = Convert.ToInt32(textBox1.Text)
+				fmMain.speed = cspSpeed
 			Case Else
 		End Select
+		Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is OverflowException
+			MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
+			Exit Sub
+		End Try
 
 		' Set only after every write above succeeds, so fmMain.btnOK being True means the
 		' stored values came from this dialog. Cancel never sets it.

@@ -30,6 +30,18 @@
                                     End Sub))
     End Function
 
+    ''' <summary>Fills the dialog as Send does, but OK only brings a note: the dialog stays open
+    ''' and Cancel closes it. Returns what was sent.</summary>
+    Private Function Refused(ByVal button As Button, ByVal fill As Action(Of Form)) As String
+        Return Printed(Sub() Answer(AddressOf button.PerformClick,
+                                    Sub(dialog)
+                                        fill(dialog)
+                                        dialog.BeginInvoke(Sub() Press(dialog, "OK"))
+                                    End Sub,
+                                    Sub(note) Press(note, "OK"),
+                                    Sub(dialog) Press(dialog, "Cancel")))
+    End Function
+
     ''' <summary>Chooses the axis (and, where given, the second panel's choice) in fmDlg2.</summary>
     Private Function Axis(ByVal x As Boolean, Optional ByVal ccw As Boolean = False, Optional ByVal number As String = Nothing) As Action(Of Form)
         Return Sub(dialog)
@@ -222,15 +234,24 @@
         Next
     End Sub
 
-    <Test> Public Sub CancelOrTextThatIsNotANumberSendsNoVar()
+    <Test> Public Sub CancelTextThatIsNotANumberOrASpeedOutOfRangeStoresAndSendsNothing()
         Start()
         Dim sent As String = Printed(Sub() Answer(AddressOf form.btnSetVar.PerformClick, Sub(dialog) Press(dialog, "Cancel")))
-        sent &= Printed(Sub() Answer(AddressOf form.btnSetVar.PerformClick,
-                                     Sub(dialog)
-                                         Values("ten")(dialog)
-                                         Assert.Throws(Of FormatException)(Sub() Press(dialog, "OK"))
-                                         Press(dialog, "Cancel")
-                                     End Sub))
-        Assert.That(sent, Does.Not.Contain("SET_VAR"))
+        sent &= Refused(form.btnSetVar, Values("20", "ten")) & Refused(form.btnSetVar, Values("20", "3", "-1"))
+        Assert.That(form.textBoxDDA.Text, [Is].EqualTo("10"))
+        Dim x As Integer = i8091Demo_VB.fmMain.x
+        sent &= Refused(form.btnIntpLine, Values("12345", ""))
+        Assert.That(i8091Demo_VB.fmMain.x, [Is].EqualTo(x))
+        sent &= Refused(form.btnIntpLine02, Values("100", "40", "3000"))
+        Assert.That(sent, Does.Not.Contain("SET_VAR").And.Not.Contain("INTP"))
+    End Sub
+
+    <Test> Public Sub MoveWithoutAPulseOrWithASpeedOutOfRangeStoresAndSendsNothing()
+        Start()
+        Dim dir As Byte = i8091Demo_VB.fmMain.dir
+        Dim sent As String = Refused(form.btnLspPulseMove, Axis(x:=True, number:="")) &
+                             Refused(form.btnCspMove, Axis(x:=True, ccw:=(dir = 0), number:="3000"))
+        Assert.That(i8091Demo_VB.fmMain.dir, [Is].EqualTo(dir))
+        Assert.That(sent, Does.Not.Contain("MOVE"))
     End Sub
 End Class
