@@ -31,8 +31,8 @@ Public Class Form1
     ''' <summary>
     ''' Display strings from the last ScanAllChannel, value and overflow, per channel index.
     ''' </summary>
-    Private temp1(8) As String
-    Private temp2(8) As String
+    Private channelValue(8) As String
+    Private channelOverflow(8) As String
     Private openDlg As Boolean
     ''' <summary>
     ''' Reset to False before each dialog. Values are applied only if it is True when ShowDialog
@@ -70,23 +70,23 @@ Public Class Form1
 
                 ' channel keeps its default of 0, which matches A0.
                 comboBoxChannel.Text = "A0"
-                Dim tempterr As Short
-                Wcon.i8080.ReadChannelMode(slot, 0, tempterr)
-                textBoxModeA0.Text = tempterr.ToString("X")
-                Wcon.i8080.ReadChannelMode(slot, 1, tempterr)
-                textBoxModeB0.Text = tempterr.ToString("X")
-                Wcon.i8080.ReadChannelMode(slot, 2, tempterr)
-                textBoxModeA1.Text = tempterr.ToString("X")
-                Wcon.i8080.ReadChannelMode(slot, 3, tempterr)
-                textBoxModeB1.Text = tempterr.ToString("X")
-                Wcon.i8080.ReadChannelMode(slot, 4, tempterr)
-                textBoxModeA2.Text = tempterr.ToString("X")
-                Wcon.i8080.ReadChannelMode(slot, 5, tempterr)
-                textBoxModeB2.Text = tempterr.ToString("X")
-                Wcon.i8080.ReadChannelMode(slot, 6, tempterr)
-                textBoxModeA3.Text = tempterr.ToString("X")
-                Wcon.i8080.ReadChannelMode(slot, 7, tempterr)
-                textBoxModeB3.Text = tempterr.ToString("X")
+                Dim channelMode As Short
+                Wcon.i8080.ReadChannelMode(slot, 0, channelMode)
+                textBoxModeA0.Text = channelMode.ToString("X")
+                Wcon.i8080.ReadChannelMode(slot, 1, channelMode)
+                textBoxModeB0.Text = channelMode.ToString("X")
+                Wcon.i8080.ReadChannelMode(slot, 2, channelMode)
+                textBoxModeA1.Text = channelMode.ToString("X")
+                Wcon.i8080.ReadChannelMode(slot, 3, channelMode)
+                textBoxModeB1.Text = channelMode.ToString("X")
+                Wcon.i8080.ReadChannelMode(slot, 4, channelMode)
+                textBoxModeA2.Text = channelMode.ToString("X")
+                Wcon.i8080.ReadChannelMode(slot, 5, channelMode)
+                textBoxModeB2.Text = channelMode.ToString("X")
+                Wcon.i8080.ReadChannelMode(slot, 6, channelMode)
+                textBoxModeA3.Text = channelMode.ToString("X")
+                Wcon.i8080.ReadChannelMode(slot, 7, channelMode)
+                textBoxModeB3.Text = channelMode.ToString("X")
                 Exit Do
             Else
                 slot += 1
@@ -124,45 +124,45 @@ Public Class Form1
         ' channel's bits are below 2, the A1, A2 and A3 boxes show the entries scanned at indices
         ' 1, 2 and 3. A0 always shows index 0.
         ScanAllChannel()
-        textBoxA0.Text = temp1(0)
-        textBoxOverA0.Text = temp2(0)
+        textBoxA0.Text = channelValue(0)
+        textBoxOverA0.Text = channelOverflow(0)
 
         If (mode(1) And &H3) > 1 Then
-            textBoxB0.Text = temp1(1)
-            textBoxOverB0.Text = temp2(1)
+            textBoxB0.Text = channelValue(1)
+            textBoxOverB0.Text = channelOverflow(1)
         End If
         If (mode(2) And &H3) > 1 Then
-            textBoxA1.Text = temp1(2)
-            textBoxOverA1.Text = temp2(2)
+            textBoxA1.Text = channelValue(2)
+            textBoxOverA1.Text = channelOverflow(2)
         Else
-            textBoxA1.Text = temp1(1)
-            textBoxOverA1.Text = temp2(1)
+            textBoxA1.Text = channelValue(1)
+            textBoxOverA1.Text = channelOverflow(1)
         End If
         If (mode(3) And &H3) > 1 Then
-            textBoxB1.Text = temp1(3)
-            textBoxOverB1.Text = temp2(3)
+            textBoxB1.Text = channelValue(3)
+            textBoxOverB1.Text = channelOverflow(3)
         End If
         If (mode(4) And &H3) > 1 Then
-            textBoxA2.Text = temp1(4)
-            textBoxOverA2.Text = temp2(4)
+            textBoxA2.Text = channelValue(4)
+            textBoxOverA2.Text = channelOverflow(4)
         Else
-            textBoxA2.Text = temp1(2)
-            textBoxOverA2.Text = temp2(2)
+            textBoxA2.Text = channelValue(2)
+            textBoxOverA2.Text = channelOverflow(2)
         End If
         If (mode(5) And &H3) > 1 Then
-            textBoxB2.Text = temp1(5)
-            textBoxOverB2.Text = temp2(5)
+            textBoxB2.Text = channelValue(5)
+            textBoxOverB2.Text = channelOverflow(5)
         End If
         If (mode(6) And &H3) > 1 Then
-            textBoxA3.Text = temp1(6)
-            textBoxOverA3.Text = temp2(6)
+            textBoxA3.Text = channelValue(6)
+            textBoxOverA3.Text = channelOverflow(6)
         Else
-            textBoxA3.Text = temp1(3)
-            textBoxOverA3.Text = temp2(3)
+            textBoxA3.Text = channelValue(3)
+            textBoxOverA3.Text = channelOverflow(3)
         End If
         If (mode(7) And &H3) > 1 Then
-            textBoxB3.Text = temp1(7)
-            textBoxOverB3.Text = temp2(7)
+            textBoxB3.Text = channelValue(7)
+            textBoxOverB3.Text = channelOverflow(7)
         End If
     End Sub
 
@@ -182,17 +182,17 @@ Public Class Form1
                 ' combineWord goes to the overflow box.
                 Case 0, 1
                     Wcon.i8080.ReadCntUpDown(slot, j, tempint, combineWord)
-                    temp1(j) = tempint.ToString("X")
-                    temp2(j) = combineWord.ToString
+                    channelValue(j) = tempint.ToString("X")
+                    channelOverflow(j) = combineWord.ToString
                 Case 2
                     Wcon.i8080.ReadFreq(slot, j, tempfloat)
-                    temp1(j) = tempfloat.ToString("0.0")
+                    channelValue(j) = tempfloat.ToString("0.0")
                     ' A frequency reading has no overflow value, so a space blanks the box.
-                    temp2(j) = " "
+                    channelOverflow(j) = " "
                 Case 3
                     Wcon.i8080.ReadCntUp(slot, j, tempint, combineWord)
-                    temp1(j) = tempint.ToString
-                    temp2(j) = combineWord.ToString
+                    channelValue(j) = tempint.ToString
+                    channelOverflow(j) = combineWord.ToString
             End Select
 
         Next
@@ -202,45 +202,45 @@ Public Class Form1
     ' Button Read click event handler
     Private Sub buttonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonRead.Click
         ScanAllChannel()
-        textBoxA0.Text = temp1(0)
-        textBoxOverA0.Text = temp2(0)
+        textBoxA0.Text = channelValue(0)
+        textBoxOverA0.Text = channelOverflow(0)
 
         If (mode(1) And &H3) > 1 Then
-            textBoxB0.Text = temp1(1)
-            textBoxOverB0.Text = temp2(1)
+            textBoxB0.Text = channelValue(1)
+            textBoxOverB0.Text = channelOverflow(1)
         End If
         If (mode(2) And &H3) > 1 Then
-            textBoxA1.Text = temp1(2)
-            textBoxOverA1.Text = temp2(2)
+            textBoxA1.Text = channelValue(2)
+            textBoxOverA1.Text = channelOverflow(2)
         Else
-            textBoxA1.Text = temp1(1)
-            textBoxOverA1.Text = temp2(1)
+            textBoxA1.Text = channelValue(1)
+            textBoxOverA1.Text = channelOverflow(1)
         End If
         If (mode(3) And &H3) > 1 Then
-            textBoxB1.Text = temp1(3)
-            textBoxOverB1.Text = temp2(3)
+            textBoxB1.Text = channelValue(3)
+            textBoxOverB1.Text = channelOverflow(3)
         End If
         If (mode(4) And &H3) > 1 Then
-            textBoxA2.Text = temp1(4)
-            textBoxOverA2.Text = temp2(4)
+            textBoxA2.Text = channelValue(4)
+            textBoxOverA2.Text = channelOverflow(4)
         Else
-            textBoxA2.Text = temp1(2)
-            textBoxOverA2.Text = temp2(2)
+            textBoxA2.Text = channelValue(2)
+            textBoxOverA2.Text = channelOverflow(2)
         End If
         If (mode(5) And &H3) > 1 Then
-            textBoxB2.Text = temp1(5)
-            textBoxOverB2.Text = temp2(5)
+            textBoxB2.Text = channelValue(5)
+            textBoxOverB2.Text = channelOverflow(5)
         End If
         If (mode(6) And &H3) > 1 Then
-            textBoxA3.Text = temp1(6)
-            textBoxOverA3.Text = temp2(6)
+            textBoxA3.Text = channelValue(6)
+            textBoxOverA3.Text = channelOverflow(6)
         Else
-            textBoxA3.Text = temp1(3)
-            textBoxOverA3.Text = temp2(3)
+            textBoxA3.Text = channelValue(3)
+            textBoxOverA3.Text = channelOverflow(3)
         End If
         If (mode(7) And &H3) > 1 Then
-            textBoxB3.Text = temp1(7)
-            textBoxOverB3.Text = temp2(7)
+            textBoxB3.Text = channelValue(7)
+            textBoxOverB3.Text = channelOverflow(7)
         End If
 
     End Sub
