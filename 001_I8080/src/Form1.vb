@@ -167,7 +167,6 @@ Public Class Form1
     End Sub
 
     Public Sub ScanAllChannel()
-        Dim ret As Int64
         Dim tempint As UInt32
         Dim j As Integer
         Dim combineWord As UInt16 = 0
@@ -176,8 +175,7 @@ Public Class Form1
         For j = 0 To 7
             ' mode is Int16, so masking with &H3 gives 0-3 and every index reaches one of the
             ' cases.
-            ret = mode(j) And &H3
-            Select Case ret
+            Select Case mode(j) And &H3
                 ' Modes 0 and 1 show the count in hex, and mode 3 shows it in decimal. In both,
                 ' combineWord goes to the overflow box.
                 Case 0, 1
@@ -274,13 +272,10 @@ Public Class Form1
 
     ' Button ClearA0 Click event handler
     Private Sub buttonClrA0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonClrA0.Click
-        Dim ret As UInt64
-
         ' In modes 0 and 1 the B counter is cleared along with A. The test uses the cached mode(),
         ' not a fresh read from the card.
         Wcon.i8080.ClrCnt(slot, 0)
-        ret = mode(0) And &H3
-        If ret < 2 Then
+        If (mode(0) And &H3) < 2 Then
             Wcon.i8080.ClrCnt(slot, 1)
         End If
     End Sub
@@ -292,10 +287,8 @@ Public Class Form1
 
     ' Button ClearA1 Click event handler
     Private Sub buttonClrA1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonClrA1.Click
-        Dim ret As UInt64
         Wcon.i8080.ClrCnt(slot, 2)
-        ret = mode(2) And &H3
-        If ret < 2 Then
+        If (mode(2) And &H3) < 2 Then
             Wcon.i8080.ClrCnt(slot, 3)
         End If
     End Sub
@@ -308,10 +301,8 @@ Public Class Form1
 
     ' Button ClearA2 Click event handler
     Private Sub buttonClrA2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonClrA2.Click
-        Dim ret As UInt64
         Wcon.i8080.ClrCnt(slot, 4)
-        ret = mode(4) And &H3
-        If ret < 2 Then
+        If (mode(4) And &H3) < 2 Then
             Wcon.i8080.ClrCnt(slot, 5)
         End If
     End Sub
@@ -323,10 +314,8 @@ Public Class Form1
 
     ' Button ClearA3 Click event handler
     Private Sub buttonClrA3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonClrA3.Click
-        Dim ret As UInt64
         Wcon.i8080.ClrCnt(slot, 6)
-        ret = mode(6) And &H3
-        If ret < 2 Then
+        If (mode(6) And &H3) < 2 Then
             Wcon.i8080.ClrCnt(slot, 7)
         End If
     End Sub
@@ -350,7 +339,7 @@ Public Class Form1
         ' while A = &HC, &H2 or &H3 let it open.
         If channel = 1 Or channel = 3 Or channel = 5 Or channel = 7 Then
             Wcon.i8080.ReadChannelMode(slot, channel - 1, temp)
-            If ((temp And &H3) < 2) And Not ((temp And &HF) = CInt(12)) Then
+            If ((temp And &H3) < 2) And Not ((temp And &HF) = 12) Then
                 openDlg = False
             End If
         End If
@@ -370,34 +359,34 @@ Public Class Form1
                     Case 0
                         tempmode = tempmode And &H3
                     Case 1
-                        tempmode = (tempmode Or CInt(4)) And CInt(7)
+                        tempmode = (tempmode Or 4) And 7
                     Case 2
-                        tempmode = (tempmode Or CInt(8)) And CInt(11)
-                    Case CInt(3)
-                        tempmode = tempmode Or CInt(12)
+                        tempmode = (tempmode Or 8) And 11
+                    Case 3
+                        tempmode = tempmode Or 12
                 End Select
                 ' Bits 4-7 are low alarm 16, high alarm 32, low pass 64 and invert 128. Each
                 ' clearing mask, such as 239 (&HEF), clears its own bit and also every bit above
                 ' bit 7. Example: &HB with only low pass chosen ends as &H4B.
                 If tempLowAlarm Then
-                    tempmode = tempmode Or CInt(16)
+                    tempmode = tempmode Or 16
                 Else
-                    tempmode = tempmode And CInt(239)
+                    tempmode = tempmode And 239
                 End If
                 If tempHighAlarm Then
-                    tempmode = tempmode Or CInt(32)
+                    tempmode = tempmode Or 32
                 Else
-                    tempmode = tempmode And CInt(223)
+                    tempmode = tempmode And 223
                 End If
                 If tempLowPass Then
-                    tempmode = tempmode Or CInt(64)
+                    tempmode = tempmode Or 64
                 Else
-                    tempmode = tempmode And CInt(191)
+                    tempmode = tempmode And 191
                 End If
                 If tempInvert Then
-                    tempmode = tempmode Or CInt(128)
+                    tempmode = tempmode Or 128
                 Else
-                    tempmode = tempmode And CInt(127)
+                    tempmode = tempmode And 127
                 End If
 
 
@@ -414,10 +403,10 @@ Public Class Form1
                             buttonClrA0.Enabled = True
                         End If
                         textBoxModeA0.Text = mode(channel).ToString("X")
-                        If (mode(channel) And CInt(3)) < 2 Then
-                            mode(channel + CInt(1)) = mode(channel)
-                            Wcon.i8080.SetChannelMode(slot, channel + CInt(1), mode(channel + CInt(1)))
-                            textBoxModeB0.Text = mode(channel + CInt(1)).ToString("X")
+                        If (mode(channel) And 3) < 2 Then
+                            mode(channel + 1) = mode(channel)
+                            Wcon.i8080.SetChannelMode(slot, channel + 1, mode(channel + 1))
+                            textBoxModeB0.Text = mode(channel + 1).ToString("X")
                             buttonClrB0.Enabled = False
                         End If
 
@@ -436,10 +425,10 @@ Public Class Form1
                             buttonClrA1.Enabled = True
                         End If
                         textBoxModeA1.Text = mode(channel).ToString("X")
-                        If (mode(channel) And CInt(3)) < 2 Then
-                            mode(channel + CInt(1)) = mode(channel)
-                            Wcon.i8080.SetChannelMode(slot, channel + CInt(1), mode(channel + CInt(1)))
-                            textBoxModeB1.Text = mode(channel + CInt(1)).ToString("X")
+                        If (mode(channel) And 3) < 2 Then
+                            mode(channel + 1) = mode(channel)
+                            Wcon.i8080.SetChannelMode(slot, channel + 1, mode(channel + 1))
+                            textBoxModeB1.Text = mode(channel + 1).ToString("X")
                             buttonClrB1.Enabled = False
                         End If
 
@@ -457,10 +446,10 @@ Public Class Form1
                             buttonClrA2.Enabled = True
                         End If
                         textBoxModeA2.Text = mode(channel).ToString("X")
-                        If (mode(channel) And CInt(3)) < 2 Then
-                            mode(channel + CInt(1)) = mode(channel)
-                            Wcon.i8080.SetChannelMode(slot, channel + CInt(1), mode(channel + CInt(1)))
-                            textBoxModeB2.Text = mode(channel + CInt(1)).ToString("X")
+                        If (mode(channel) And 3) < 2 Then
+                            mode(channel + 1) = mode(channel)
+                            Wcon.i8080.SetChannelMode(slot, channel + 1, mode(channel + 1))
+                            textBoxModeB2.Text = mode(channel + 1).ToString("X")
                             buttonClrB2.Enabled = False
                         End If
                     Case 5
@@ -478,10 +467,10 @@ Public Class Form1
                         End If
                         textBoxModeA3.Text = mode(channel).ToString("X")
                         ' This is the same test as < 2 in the other A cases.
-                        If Not ((mode(channel) And CInt(3)) > 1) Then
-                            mode(channel + CInt(1)) = mode(channel)
-                            Wcon.i8080.SetChannelMode(slot, channel + CInt(1), mode(channel + CInt(1)))
-                            textBoxModeB3.Text = mode(channel + CInt(1)).ToString("X")
+                        If Not ((mode(channel) And 3) > 1) Then
+                            mode(channel + 1) = mode(channel)
+                            Wcon.i8080.SetChannelMode(slot, channel + 1, mode(channel + 1))
+                            textBoxModeB3.Text = mode(channel + 1).ToString("X")
                             buttonClrB3.Enabled = False
                         End If
                     Case 7

@@ -44,7 +44,7 @@ Partial Public Class FormSetMode
             Me.comboBoxFreqMode.SelectedIndex = (modetemp And 15) >> 2
         Else
             ' The frequency mode only applies in Frequency Mode (index 2).
-            Form1.tempFreq = Convert.ToUInt16(0)
+            Form1.tempFreq = 0
             Me.comboBoxFreqMode.SelectedIndex = 0
             Me.comboBoxFreqMode.Enabled = False
         End If
