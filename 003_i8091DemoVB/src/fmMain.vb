@@ -111,37 +111,37 @@ Public Class fmMain
         textBoxHSP.Text = card1_HSP
         ' Any nonzero mode shows PULSE_DIR. The same zero/nonzero rule applies to the direction,
         ' servo and NC fields below.
-        If card1_xmode = 0 Then
+        If card1_xmode = CW_CCW Then
             textBoxXmode.Text = "CW_CCW"
         Else
             textBoxXmode.Text = "PULSE_DIR"
         End If
-        If card1_ymode = 0 Then
+        If card1_ymode = CW_CCW Then
             textBoxYmode.Text = "CW_CCW"
         Else
             textBoxYmode.Text = "PULSE_DIR"
         End If
-        If card1_xdir = 0 Then
+        If card1_xdir = NORMAL Then
             textBoxXdir.Text = "NORMAL"
         Else
             textBoxXdir.Text = "REVERSE"
         End If
-        If card1_ydir = 0 Then
+        If card1_ydir = NORMAL Then
             textBoxYdir.Text = "NORMAL"
         Else
             textBoxYdir.Text = "REVERSE"
         End If
-        If card1_xson = 0 Then
+        If card1_xson = OFF_ Then
             textBoxXson.Text = "OFF"
         Else
             textBoxXson.Text = "ON"
         End If
-        If card1_yson = 0 Then
+        If card1_yson = OFF_ Then
             textBoxYson.Text = "OFF"
         Else
             textBoxYson.Text = "ON"
         End If
-        If card1_NCmode = 0 Then
+        If card1_NCmode = OFF_ Then
             textBoxNC.Text = "OFF"
         Else
             textBoxNC.Text = "ON"
@@ -184,14 +184,14 @@ Public Class fmMain
         card1_AD = 3
         card1_LSP = 5
         card1_HSP = 150
-        card1_xmode = 0
-        card1_ymode = 0
-        card1_xdir = 0
-        card1_ydir = 0
+        card1_xmode = CW_CCW
+        card1_ymode = CW_CCW
+        card1_xdir = NORMAL
+        card1_ydir = NORMAL
         ' Servo starts ON for both axes, so initialization sends SET_SERVO_ON with 1,1.
-        card1_xson = 1
-        card1_yson = 1
-        card1_NCmode = 0
+        card1_xson = ON_
+        card1_yson = ON_
+        card1_NCmode = OFF_
 
         infoShow()
         '   search the I-8091 card
