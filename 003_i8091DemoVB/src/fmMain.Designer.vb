@@ -10,7 +10,7 @@ Partial Class fmMain
     Friend WithEvents btnHspOrg As System.Windows.Forms.Button
     Friend WithEvents btnLspOrg As System.Windows.Forms.Button
     Friend WithEvents labelSet As System.Windows.Forms.Label
-    Friend WithEvents labelReslutMsg As System.Windows.Forms.Label
+    Friend WithEvents labelResultMsg As System.Windows.Forms.Label
     Friend WithEvents labelSingle As System.Windows.Forms.Label
     Friend WithEvents panel2 As System.Windows.Forms.Panel
     Friend WithEvents btnSlowDown As System.Windows.Forms.Button
@@ -90,7 +90,7 @@ Partial Class fmMain
         Me.btnHspOrg = New System.Windows.Forms.Button
         Me.btnLspOrg = New System.Windows.Forms.Button
         Me.labelSet = New System.Windows.Forms.Label
-        Me.labelReslutMsg = New System.Windows.Forms.Label
+        Me.labelResultMsg = New System.Windows.Forms.Label
         Me.labelSingle = New System.Windows.Forms.Label
         Me.panel2 = New System.Windows.Forms.Panel
         Me.btnSlowDown = New System.Windows.Forms.Button
@@ -215,12 +215,12 @@ Partial Class fmMain
         Me.labelSet.Size = New System.Drawing.Size(80, 20)
         Me.labelSet.Text = "Set"
         '
-        'labelReslutMsg
+        'labelResultMsg
         '
-        Me.labelReslutMsg.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold)
-        Me.labelReslutMsg.Location = New System.Drawing.Point(13, 239)
-        Me.labelReslutMsg.Size = New System.Drawing.Size(144, 20)
-        Me.labelReslutMsg.Text = "Result Information"
+        Me.labelResultMsg.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.labelResultMsg.Location = New System.Drawing.Point(13, 239)
+        Me.labelResultMsg.Size = New System.Drawing.Size(144, 20)
+        Me.labelResultMsg.Text = "Result Information"
         '
         'labelSingle
         '
@@ -649,7 +649,7 @@ Partial Class fmMain
         Me.ClientSize = New System.Drawing.Size(640, 415)
         Me.Controls.Add(Me.panel3)
         Me.Controls.Add(Me.labelSet)
-        Me.Controls.Add(Me.labelReslutMsg)
+        Me.Controls.Add(Me.labelResultMsg)
         Me.Controls.Add(Me.labelSingle)
         Me.Controls.Add(Me.panel2)
         Me.Controls.Add(Me.labelYson)
